@@ -195,7 +195,7 @@ Module Program
                 Case Else
                     .ShipService = ShipServiceType.Classic
             End Select
-            strFehler &= ("myOrderData.ParcelData.ShipService = DPDCloudService.ShipServiceType.Classic" & vbNewLine)
+            strFehler &= ("myOrderData.ParcelData.ShipService = DPDCloudService.ShipServiceType." & .ShipService.ToString() & vbNewLine)
 
         End With
         IO.File.WriteAllText(path & "\DPD_Request.txt", strFehler)

@@ -347,4 +347,174 @@ Namespace DPDCloudService
         CashOnDeliveryService
     End Enum
     
+    ''' <summary>
+    ''' Message classes of the contract, with only the members that Program sets or reads.
+    ''' XmlSerializer writes each public property as an element, in the order declared here.
+    ''' </summary>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9032.0"),  _
+     System.SerializableAttribute(),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="https://cloud.dpd.com/")>  _
+    Partial Public Class setOrderRequestType
+        
+        Public Property Version As Integer
+        Public Property Language As String
+        Public Property PartnerCredentials As PartnerCredentialType
+        Public Property UserCredentials As UserCredentialType
+        Public Property OrderAction As OrderActionType
+        Public Property OrderSettings As OrderSettingsType
+        Public Property OrderDataList As OrderDataType()
+    End Class
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9032.0"),  _
+     System.SerializableAttribute(),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="https://cloud.dpd.com/")>  _
+    Partial Public Class PartnerCredentialType
+        
+        Public Property Name As String
+        Public Property Token As String
+    End Class
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9032.0"),  _
+     System.SerializableAttribute(),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="https://cloud.dpd.com/")>  _
+    Partial Public Class UserCredentialType
+        
+        Public Property cloudUserID As Integer
+        Public Property Token As String
+    End Class
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9032.0"),  _
+     System.SerializableAttribute(),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="https://cloud.dpd.com/")>  _
+    Partial Public Class OrderSettingsType
+        
+        Public Property LabelSize As LabelSizeType
+        Public Property LabelStartPosition As LabelStartPositionType
+        Public Property ShipDate As Date
+    End Class
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9032.0"),  _
+     System.SerializableAttribute(),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="https://cloud.dpd.com/")>  _
+    Partial Public Class OrderDataType
+        
+        Public Property ShipAddress As AddressType
+        Public Property ParcelData As ParcelDataType
+    End Class
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9032.0"),  _
+     System.SerializableAttribute(),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="https://cloud.dpd.com/")>  _
+    Partial Public Class AddressType
+        
+        Public Property Company As String
+        Public Property Gender As String
+        Public Property Salutation As String
+        Public Property FirstName As String
+        Public Property LastName As String
+        Public Property Name As String
+        Public Property Street As String
+        Public Property HouseNo As String
+        Public Property ZipCode As String
+        Public Property City As String
+        Public Property Country As String
+        Public Property State As String
+        Public Property Phone As String
+        Public Property Mail As String
+    End Class
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9032.0"),  _
+     System.SerializableAttribute(),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="https://cloud.dpd.com/")>  _
+    Partial Public Class ParcelDataType
+        
+        Public Property YourInternalID As String
+        Public Property Content As String
+        Public Property Weight As Double
+        Public Property Reference1 As String
+        Public Property Reference2 As String
+        Public Property ShipService As ShipServiceType
+    End Class
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9032.0"),  _
+     System.SerializableAttribute(),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="https://cloud.dpd.com/")>  _
+    Partial Public Class setOrderResponseType
+        
+        Public Property ErrorDataList As ErrorDataType()
+        Public Property LabelResponse As LabelResponseType
+    End Class
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9032.0"),  _
+     System.SerializableAttribute(),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="https://cloud.dpd.com/")>  _
+    Partial Public Class ErrorDataType
+        
+        Public Property ErrorMsgLong As String
+    End Class
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9032.0"),  _
+     System.SerializableAttribute(),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="https://cloud.dpd.com/")>  _
+    Partial Public Class LabelResponseType
+        
+        Public Property LabelPDF As String
+        Public Property LabelDataList As LabelDataType()
+    End Class
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9032.0"),  _
+     System.SerializableAttribute(),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="https://cloud.dpd.com/")>  _
+    Partial Public Class LabelDataType
+        
+        Public Property ParcelNo As String
+    End Class
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9032.0"),  _
+     System.SerializableAttribute(),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="https://cloud.dpd.com/")>  _
+    Partial Public Class getZipCodeRulesRequestType
+    End Class
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9032.0"),  _
+     System.SerializableAttribute(),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="https://cloud.dpd.com/")>  _
+    Partial Public Class getZipCodeRulesResponseType
+    End Class
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9032.0"),  _
+     System.SerializableAttribute(),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="https://cloud.dpd.com/")>  _
+    Partial Public Class getParcelShopFinderRequestType
+    End Class
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9032.0"),  _
+     System.SerializableAttribute(),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="https://cloud.dpd.com/")>  _
+    Partial Public Class getParcelShopFinderResponseType
+    End Class
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9032.0"),  _
+     System.SerializableAttribute(),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="https://cloud.dpd.com/")>  _
+    Partial Public Class getParcelLifeCycleRequestType
+    End Class
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9032.0"),  _
+     System.SerializableAttribute(),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="https://cloud.dpd.com/")>  _
+    Partial Public Class getParcelLifeCycleResponseType
+    End Class
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9032.0"),  _
+     System.SerializableAttribute(),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="https://cloud.dpd.com/")>  _
+    Partial Public Class getOrderStatusRequestType
+    End Class
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9032.0"),  _
+     System.SerializableAttribute(),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="https://cloud.dpd.com/")>  _
+    Partial Public Class getOrderStatusResponseType
+    End Class
 End Namespace
