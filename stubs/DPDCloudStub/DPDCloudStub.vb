@@ -59,7 +59,6 @@ Module DPDCloudStub
         If request.PartnerCredentials Is Nothing OrElse String.IsNullOrEmpty(request.PartnerCredentials.Token) Then missing.Add("PartnerCredentials.Token")
         If request.UserCredentials Is Nothing OrElse String.IsNullOrEmpty(request.UserCredentials.Token) Then missing.Add("UserCredentials.Token")
         Dim orders As OrderDataType() = If(request.OrderDataList, New OrderDataType() {})
-        If orders.Length = 0 Then missing.Add("OrderDataList")
         For Each order In orders
             Dim a As AddressType = If(order.ShipAddress, New AddressType)
             For Each field In {"Name", "Street", "ZipCode", "City", "Country"}
