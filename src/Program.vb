@@ -7,10 +7,8 @@ Module Program
     ''' receives the output files.
     ''' </summary>
     Sub Main(args As String())
-        ' Element 0 of GetCommandLineArgs is the program path, so element 1 equals args(0).
         ' Started without an argument, this throws before anything is read.
-        Dim myArgs As String() = {Environment.GetCommandLineArgs()(1), Nothing, Nothing}
-        setOrder(myArgs(0))
+        setOrder(args(0))
     End Sub
 
     ''' <summary>
@@ -212,7 +210,7 @@ Module Program
 
         'hier wird der Webservice aufgerufen
         Dim myDPD As New DPDCloudService.DPDCloudService_v1SoapClient()
-        Dim mySetOrderResponse As New setOrderResponseType
+        Dim mySetOrderResponse As setOrderResponseType
 
         ' Blocking call. Faults and connection errors are not caught here, so they end the program
         ' without writing DPD_Paketnummer.txt or the PDF.
