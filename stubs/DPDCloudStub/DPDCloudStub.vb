@@ -60,9 +60,9 @@ Module DPDCloudStub
         If request.UserCredentials Is Nothing OrElse String.IsNullOrEmpty(request.UserCredentials.Token) Then missing.Add("UserCredentials.Token")
         Dim orders As OrderDataType() = If(request.OrderDataList, New OrderDataType() {})
         For Each order In orders
-            Dim a As AddressType = If(order.ShipAddress, New AddressType)
+            Dim address As AddressType = If(order.ShipAddress, New AddressType)
             For Each field In {"Name", "Street", "ZipCode", "City", "Country"}
-                If String.IsNullOrEmpty(CallByName(a, field, CallType.Get)) Then missing.Add("ShipAddress." & field)
+                If String.IsNullOrEmpty(CallByName(address, field, CallType.Get)) Then missing.Add("ShipAddress." & field)
             Next
         Next
         Dim response As New setOrderResponseType
@@ -71,14 +71,14 @@ Module DPDCloudStub
             Return response
         End If
         response.LabelResponse = New LabelResponseType
-        response.LabelResponse.LabelDataList = orders.Select(Function(o) New LabelDataType With {.ParcelNo = (Threading.Interlocked.Increment(lastParcelNo)).ToString()}).ToArray()
+        response.LabelResponse.LabelDataList = orders.Select(Function(o) New LabelDataType With {.ParcelNo = Threading.Interlocked.Increment(lastParcelNo).ToString()}).ToArray()
         Dim pages As New List(Of String)
         For i = 0 To orders.Length - 1
-            Dim a = orders(i).ShipAddress
-            Dim p = If(orders(i).ParcelData, New ParcelDataType)
-            pages.Add(LabelPage({"Parcel " & response.LabelResponse.LabelDataList(i).ParcelNo, p.ShipService.ToString(), a.Name,
-                                 a.Street & " " & a.HouseNo, a.Country & "-" & a.ZipCode & " " & a.City, a.Phone,
-                                 p.Reference1, p.Reference2, "Weight " & p.Weight.ToString(Globalization.CultureInfo.InvariantCulture)}))
+            Dim address = orders(i).ShipAddress
+            Dim parcel = If(orders(i).ParcelData, New ParcelDataType)
+            pages.Add(LabelPage({"Parcel " & response.LabelResponse.LabelDataList(i).ParcelNo, parcel.ShipService.ToString(), address.Name,
+                                 address.Street & " " & address.HouseNo, address.Country & "-" & address.ZipCode & " " & address.City, address.Phone,
+                                 parcel.Reference1, parcel.Reference2, "Weight " & parcel.Weight.ToString(Globalization.CultureInfo.InvariantCulture)}))
         Next
         response.LabelResponse.LabelPDF = Convert.ToBase64String(Pdf(pages))
         Return response
